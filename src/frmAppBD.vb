@@ -17,8 +17,8 @@ Public Class frmAppBD
     Private Sub frmAppBD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '2-String de conexão
 
-        ' Ajuste o caminho do banco de dados de acordo com o caminho do seu pc
-        strcon = "Data Source=.\SQLEXPRESS;AttachDbFilename=D:\Documents and Settings\usuario\Meus documentos\Cadastro.mdf;Integrated Security=True;Connect Timeout=30;User Instance=True"
+        ' Lida da string de conexão "Cadastro" do App.config: ajuste o servidor e o login nela
+        strcon = ConfigurationManager.ConnectionStrings("Cadastro").ConnectionString
         '3-Declara on select 
         Dim strsel As String = "Select * from Clientes order by codigo"
 
