@@ -162,16 +162,16 @@ Module SqlServerStandIn
         Try
             Using cmd As New NpgsqlCommand(sql, pg)
                 cmd.Parameters.AddRange(values.ToArray())
-                Dim rd = cmd.ExecuteReader()
-                Dim sets = 0
-                Do
-                    If rd.FieldCount > 0 Then
-                        WriteResultSet(w, rd)
-                        sets += 1
-                    End If
-                Loop While rd.NextResult()
-                Done(w, If(sets = 0, &H10, 0), 0, If(sets = 0, Math.Max(rd.RecordsAffected, 0), 0))
-                rd.Close()
+                Using rd = cmd.ExecuteReader()
+                    Dim sets = 0
+                    Do
+                        If rd.FieldCount > 0 Then
+                            WriteResultSet(w, rd)
+                            sets += 1
+                        End If
+                    Loop While rd.NextResult()
+                    Done(w, If(sets = 0, &H10, 0), 0, If(sets = 0, Math.Max(rd.RecordsAffected, 0), 0))
+                End Using
             End Using
         Catch ex As PostgresException
             w.BaseStream.SetLength(0)
