@@ -5,7 +5,7 @@ CREATE TABLE Clientes (
     Endereco VARCHAR(100) NOT NULL,
     Cidade VARCHAR(60) NOT NULL,
     Estado CHAR(2) NOT NULL,
-    Nascimento DATETIME NOT NULL,
+    Nascimento DATETIME NULL,
     Email VARCHAR(100) NOT NULL,
     Comentarios VARCHAR(1000) NOT NULL
 )

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Public Class frmAppBD
 
     '1-Declara vars para uso
-    Dim dt As DataTable
+    Dim dt As New DataTable
     Dim da As SqlDataAdapter
     Dim connBD As SqlConnection
     Dim ds As DataSet
@@ -57,7 +57,9 @@ Public Class frmAppBD
 
 
         Catch ex As Exception
-            ' If loading fails, dt stays Nothing.
+            ' If loading fails, dt stays an empty table, so the navigation buttons show nothing. Novo
+            ' is disabled, because a new row needs the table's columns.
+            btnNovo.Enabled = False
             MessageBox.Show("Erro: " & ex.Message, "Sem conexão", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -107,6 +109,9 @@ Public Class frmAppBD
             ' errors.
             btnAtualizar.Enabled = True
             btnEliminar.Enabled = True
+            ' Shows the last row, which is the new one when the insert succeeded, so that registro
+            ' and the boxes agree again.
+            btnUltimo_Click(Nothing, Nothing)
 
         End If
 
@@ -244,13 +249,13 @@ Public Class frmAppBD
 
         ' Declara um insert command com base em sql text
         Dim comm As New SqlCommand(strInsertComm, connBD)
-        ' The INSERT reads the text boxes directly, not the DataRow filled by atribuirDados, so
-        ' @Nascimento gets the raw box text.
+        ' The INSERT reads the text boxes directly, except @Nascimento, which takes the date that
+        ' atribuirDados put in the DataRow (DBNull when the box is empty or holds no date).
         comm.Parameters.AddWithValue("@Nome", txtNome.Text)
         comm.Parameters.AddWithValue("@Endereco", txtEndereco.Text)
         comm.Parameters.AddWithValue("@Cidade", txtCidade.Text)
         comm.Parameters.AddWithValue("@Estado", txtEstado.Text)
-        comm.Parameters.AddWithValue("@Nascimento", txtNascimento.Text)
+        comm.Parameters.AddWithValue("@Nascimento", dr.Item("Nascimento"))
         comm.Parameters.AddWithValue("@Email", txtEmail.Text)
         comm.Parameters.AddWithValue("@Comentarios", txtComentarios.Text)
         da.InsertCommand = comm
@@ -301,7 +306,7 @@ Public Class frmAppBD
         comm.Parameters.AddWithValue("@Endereco", txtEndereco.Text)
         comm.Parameters.AddWithValue("@Cidade", txtCidade.Text)
         comm.Parameters.AddWithValue("@Estado", txtEstado.Text)
-        comm.Parameters.AddWithValue("@Nascimento", txtNascimento.Text)
+        comm.Parameters.AddWithValue("@Nascimento", dr.Item("Nascimento"))
         comm.Parameters.AddWithValue("@Email", txtEmail.Text)
         comm.Parameters.AddWithValue("@Comentarios", txtComentarios.Text)
         ' The key comes from the row at registro, not from txtCodigo, so the WHERE clause always
@@ -362,6 +367,8 @@ Public Class frmAppBD
                 da.Fill(ds, "Clientes")
                 ' Pega novamente
                 dt = ds.Tables("Clientes")
+                ' Shows the row before the deleted one, so that registro and the boxes agree again.
+                btnAnterior_Click(Nothing, Nothing)
             End If
 
         Catch ex As Exception
@@ -394,7 +401,7 @@ Public Class frmAppBD
         txtEndereco.Text = dr.Item("Endereco")
         txtCidade.Text = dr.Item("Cidade")
         txtEstado.Text = dr.Item("Estado")
-        txtNascimento.Text = dr.Item("Nascimento")
+        txtNascimento.Text = If(IsDBNull(dr.Item("Nascimento")), "", dr.Item("Nascimento"))
         txtEmail.Text = dr.Item("Email")
         txtComentarios.Text = dr.Item("Comentarios")
         ' Para quando testarmos a existência de dados em branco 

@@ -129,6 +129,10 @@ Module SqlServerStandIn
                         Case 8 : value = BitConverter.ToInt64(m, pos + 3)
                     End Select
                     pos += 3 + length
+                Case &H6F ' DATETIMN: days since 1900-01-01, then 1/300 s since midnight
+                    Dim length = m(pos + 2)
+                    If length = 8 Then value = #1/1/1900#.AddDays(BitConverter.ToInt32(m, pos + 3)).AddMilliseconds(BitConverter.ToInt32(m, pos + 7) / 0.3)
+                    pos += 3 + length
                 Case &HE7, &HA7, &HEF, &HAF ' NVARCHAR, VARCHAR, NCHAR, CHAR
                     Dim text = If(type = &HE7 OrElse type = &HEF, Encoding.Unicode, Encoding.Latin1)
                     Dim bytes As New MemoryStream
@@ -152,7 +156,8 @@ Module SqlServerStandIn
                     Throw New NotSupportedException("RPC parameter type " & type)
             End Select
             ' Strings go untyped, so that PostgreSQL converts them to the column's type.
-            list.Add(New NpgsqlParameter(name.TrimStart("@"c), If(type = &H26, NpgsqlDbType.Bigint, NpgsqlDbType.Unknown)) With {.Value = value})
+            Dim pgType = If(type = &H26, NpgsqlDbType.Bigint, If(type = &H6F, NpgsqlDbType.Timestamp, NpgsqlDbType.Unknown))
+            list.Add(New NpgsqlParameter(name.TrimStart("@"c), pgType) With {.Value = value})
         End While
         Return list
     End Function

@@ -7,10 +7,14 @@ Public Class frmAppBDTests
     Private ReadOnly form As New frmAppBD
 
     <Fact, Trait("Servidor", "Nenhum")>
-    Public Sub Load_SemServidor_MostraSemConexao()
+    Public Sub Load_SemServidor_MostraSemConexaoENavegaSemErro()
         Dim boxes = Open()
         Assert.Single(boxes)
         Assert.StartsWith("Sem conexão: Erro: ", boxes(0))
+        Assert.False(Ctl("btnNovo").Enabled)
+        For Each button In {"btnProximo", "btnUltimo", "btnAnterior", "btnPrimeiro", "btnAtualizar", "btnEliminar"}
+            Assert.Empty(Click(button))
+        Next
     End Sub
 
     <Fact>
@@ -62,6 +66,10 @@ Public Class frmAppBDTests
         Dim row = Sql("SELECT * FROM Clientes WHERE Nome = @p0", "Carla").Rows(0)
         Assert.Equal({"Rua C", "Olinda", "PE", "carla@x.example", "nova"}, {row("Endereco"), row("Cidade"), row("Estado"), row("Email"), row("Comentarios")})
         Assert.Equal(#3/15/1990#, row("Nascimento"))
+        ' The new record is the one shown, so Atualiza changes it and not the row shown before.
+        Ctl("txtNome").Text = "Carla Lima"
+        Click("btnAtualizar")
+        Assert.Equal({"Ana", "Carla Lima"}, Names())
     End Sub
 
     <Fact>
@@ -91,15 +99,16 @@ Public Class frmAppBDTests
     End Sub
 
     <Fact>
-    Public Sub Atualiza_DataInvalidaRejeitadaPeloServidor_MostraErroSemAlterar()
+    Public Sub Atualiza_DataVazia_GravaSemDataEExibeEmBranco()
         Rows("Ana")
         Open()
-        Ctl("txtNome").Text = "Outra"
-        Ctl("txtNascimento").Text = "não é data"
+        Ctl("txtNascimento").Text = ""
         Dim boxes = Click("btnAtualizar")
         Assert.Single(boxes)
-        Assert.StartsWith("Erro: ", boxes(0))
-        Assert.Equal({"Ana"}, Names())
+        Assert.EndsWith(": Registro alterado com sucesso.", boxes(0))
+        Assert.Equal(DBNull.Value, Sql("SELECT Nascimento FROM Clientes").Rows(0)(0))
+        Click("btnPrimeiro")
+        Assert.Equal({"Ana", ""}, {Shown("txtNome"), Shown("txtNascimento")})
     End Sub
 
     <Fact>
@@ -110,6 +119,10 @@ Public Class frmAppBDTests
         Dim boxes = Click("btnEliminar")
         Assert.Single(boxes)
         Assert.EndsWith(": Registro Excluído com sucesso.", boxes(0))
+        Assert.Equal({"Ana", "Carla"}, Names())
+        ' The boxes then show Ana, the row that Atualiza writes, and not the deleted Bruno.
+        Assert.Equal("Ana", Shown("txtNome"))
+        Click("btnAtualizar")
         Assert.Equal({"Ana", "Carla"}, Names())
     End Sub
 
