@@ -23,8 +23,6 @@ Public Class frmAppBD
         Dim strsel As String = "Select * from Clientes order by codigo"
 
         Try
-            ' Conectando
-            Dim conectBD As SqlConnection = New SqlConnection(strcon)
             ' Limpa o dataset para não repetir registros 
             ds = New DataSet
 
